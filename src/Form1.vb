@@ -141,6 +141,7 @@ err:
         If My.Computer.FileSystem.FileExists("Data.dat") Then
         Else
             Form3.Show()
+            Application.DoEvents()
             FileOpen(1, "Data.dat", OpenMode.Binary)
             ' VB array bounds are inclusive, so this writes 452984833 zero bytes, about 432 MB
             ' (432 × 1024 × 1024 = 452984832), the size the speed formulas assume.
