@@ -21,7 +21,9 @@ Namespace My
                 For Each d In IO.DriveInfo.GetDrives()
                     list.Add(New StandInDrive(d.Name, d.DriveType, d.Name))
                 Next
-                For Each folder In IO.Directory.GetDirectories(CurrentDirectory, "?:")
+                Dim folders = IO.Directory.GetDirectories(CurrentDirectory, "?:")
+                Array.Sort(folders, StringComparer.OrdinalIgnoreCase) ' drives are listed by letter
+                For Each folder In folders
                     list.Add(New StandInDrive(IO.Path.GetFileName(folder) & "\", IO.DriveType.Removable, folder))
                 Next
                 Return list
