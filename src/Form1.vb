@@ -69,33 +69,33 @@ Public Class Form1
         Label3.Text = "正在鉴定..."
 
         On Error GoTo err
-        Dim 下载以前 As Integer
-        Dim 下载以后 As Integer
-        Dim 下载时长 As Integer
+        Dim 下载以前 As Date
+        Dim 下载以后 As Date
+        Dim 下载时长 As Double
         Dim 下载速度 As Integer
-        Dim 读取以前 As Integer
-        Dim 读取以后 As Integer
-        Dim 读取时长 As Integer
+        Dim 读取以前 As Date
+        Dim 读取以后 As Date
+        Dim 读取时长 As Double
         Dim 读取速度 As Integer
 
         Dim 估计价格 As Double
 
 
-        下载以前 = Hour(Now) * 3600 + Minute(Now) * 60 + Second(Now)
+        下载以前 = Now
         ' This call does not overwrite, so an existing test file on the drive raises an error and
         ' jumps to err.
         My.Computer.FileSystem.CopyFile((My.Computer.FileSystem.CurrentDirectory) & "\Data.dat", U盘列表 & ":\valrilia_Udisktest.dat")
-        下载以后 = Hour(Now) * 3600 + Minute(Now) * 60 + Second(Now)
-        下载时长 = (下载以后 - 下载以前)
+        下载以后 = Now
+        下载时长 = (下载以后 - 下载以前).TotalSeconds
         下载速度 = Int(432 / 下载时长)
         Xierutxt.Text = "写入速度:" & 下载速度 & "MB/s"
 
-        读取以前 = Hour(Now) * 3600 + Minute(Now) * 60 + Second(Now)
+        读取以前 = Now
         ' Overwriting Data.dat both restores the local source file and removes the test file from
         ' the drive.
         My.Computer.FileSystem.MoveFile(U盘列表 & ":\valrilia_Udisktest.dat", (My.Computer.FileSystem.CurrentDirectory) & "\Data.dat", True)
-        读取以后 = Hour(Now) * 3600 + Minute(Now) * 60 + Second(Now)
-        读取时长 = (读取以后 - 读取以前)
+        读取以后 = Now
+        读取时长 = (读取以后 - 读取以前).TotalSeconds
         读取速度 = Int(432 / 读取时长)
         Duqvtxt.Text = "读取速度:" & 读取速度 & "MB/s"
 

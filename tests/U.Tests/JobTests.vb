@@ -91,8 +91,8 @@ Public Class JobTests
                       Assert.Empty(MessageBoxes)
                       Dim write = CInt(f.Xierutxt.Text.Split(":"c, "M"c)(1))
                       Dim read = CInt(f.Duqvtxt.Text.Split(":"c, "M"c)(1))
-                      Assert.InRange(write, 100, 216) ' 432 MB at 200 MB/s: 2 to 4 whole seconds
-                      Assert.InRange(read, 100, 216)
+                      Assert.InRange(write, 100, 200) ' 432 MB at 200 MB/s or slower
+                      Assert.InRange(read, 100, 200)
                       Dim size = CInt(Int(New DriveInfo(Environment.CurrentDirectory).TotalSize / 1024 ^ 3))
                       Assert.Equal("优盘容量:" & size & "G", f.Rongliangtxt.Text)
                       Assert.Equal("估计价位:" & Int(1.34 * (write + read + size)) & "元", f.Gujitxt.Text)
@@ -100,6 +100,12 @@ Public Class JobTests
                       Assert.True(f.PictureBox1.Enabled)
                       Assert.Equal(452984833L, New FileInfo("Data.dat").Length)
                       Assert.Empty(Directory.GetFiles("E:"))
+                      ' A drive read back within a second is timed, not divided by zero.
+                      Environment.SetEnvironmentVariable("USB_MBPS", "100000")
+                      Raise(f.Label3, "Click")
+                      WaitForTest()
+                      Assert.Empty(MessageBoxes)
+                      Assert.InRange(CInt(f.Duqvtxt.Text.Split(":"c, "M"c)(1)), 433, Integer.MaxValue)
                   End Sub)
     End Sub
 
