@@ -112,9 +112,11 @@ Public Class Form1
         Label3.Enabled = True
         PictureBox1.Enabled = True
         Exit Sub
-' Restores the same controls as the success path.
+' Removes a test file left on the drive, so that the next run can copy it again, and restores the
+' same controls as the success path.
 err:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "提示")
+        If My.Computer.FileSystem.FileExists(U盘列表 & ":\valrilia_Udisktest.dat") Then My.Computer.FileSystem.DeleteFile(U盘列表 & ":\valrilia_Udisktest.dat")
         Label3.Text = "一键鉴定"
         Label3.Enabled = True
         PictureBox1.Enabled = True

@@ -37,9 +37,14 @@ Namespace My
             Throw New IO.DriveNotFoundException(drive)
         End Function
 
+        ' Mono's FileExists does not map the backslashes of a drive path such as E:\x, even under MONO_IOMAP.
         Public Function FileExists(ByVal file As String) As Boolean
-            Return FileIO.FileSystem.FileExists(file)
+            Return FileIO.FileSystem.FileExists(file.Replace("\", "/"))
         End Function
+
+        Public Sub DeleteFile(ByVal file As String)
+            FileIO.FileSystem.DeleteFile(file)
+        End Sub
 
         Public Sub CopyFile(ByVal source As String, ByVal destination As String)
             AtDriveSpeed(source, destination, Sub() FileIO.FileSystem.CopyFile(source, destination))

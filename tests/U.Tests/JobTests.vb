@@ -153,6 +153,11 @@ Public Class JobTests
                       Assert.Equal("一键鉴定", f.Label3.Text)
                       Assert.True(f.PictureBox1.Enabled)
                       Assert.Equal("写入速度:未鉴定", f.Xierutxt.Text)
+                      ' The failed run leaves no test file behind, so the next one goes through.
+                      Raise(f.Label3, "Click")
+                      WaitForTest()
+                      Assert.Single(MessageBoxes)
+                      Assert.Matches("^写入速度:\d+MB/s$", f.Xierutxt.Text)
                   End Sub)
     End Sub
 
