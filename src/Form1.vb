@@ -5,7 +5,7 @@ Public Class Form1
     Public 鉴定即将开始 As Object
 
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
-        MessageBox.Show("有天U盘鉴定器V0.9" & Chr(13) & Chr(10) & "by ixvedex QQ 100001" & Chr(13) & Chr(10) & "官网:www.valrilia.example", "关于")
+        MessageBox.Show("有天U盘鉴定器V0.9" & vbCrLf & "by ixvedex QQ 100001" & vbCrLf & "官网:www.valrilia.example", "关于")
     End Sub
 
     Private Sub Label2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label2.MouseEnter
