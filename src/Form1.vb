@@ -102,7 +102,7 @@ Public Class Form1
         Dim 容量 As Long
         Dim 容量G As Integer
         容量 = My.Computer.FileSystem.GetDriveInfo(U盘列表 & ":\").TotalSize
-        容量G = Int(CType(容量.ToString, Double) / 1024 / 1024 / 1024)
+        容量G = Int(容量 / 1024 / 1024 / 1024)
         Rongliangtxt.Text = "优盘容量:" & 容量G & "G"
         估计价格 = Int(1.34 * (读取速度 + 下载速度 + 容量G))
         Gujitxt.Text = "估计价位:" & 估计价格 & "元"
