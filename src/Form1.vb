@@ -84,7 +84,7 @@ Public Class Form1
         下载以前 = Now
         ' This call does not overwrite, so an existing test file on the drive raises an error and
         ' jumps to err.
-        My.Computer.FileSystem.CopyFile((My.Computer.FileSystem.CurrentDirectory) & "\Data.dat", U盘列表 & ":\valrilia_Udisktest.dat")
+        My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.CurrentDirectory & "\Data.dat", U盘列表 & ":\valrilia_Udisktest.dat")
         下载以后 = Now
         下载时长 = (下载以后 - 下载以前).TotalSeconds
         下载速度 = Int(432 / 下载时长)
@@ -93,7 +93,7 @@ Public Class Form1
         读取以前 = Now
         ' Overwriting Data.dat both restores the local source file and removes the test file from
         ' the drive.
-        My.Computer.FileSystem.MoveFile(U盘列表 & ":\valrilia_Udisktest.dat", (My.Computer.FileSystem.CurrentDirectory) & "\Data.dat", True)
+        My.Computer.FileSystem.MoveFile(U盘列表 & ":\valrilia_Udisktest.dat", My.Computer.FileSystem.CurrentDirectory & "\Data.dat", True)
         读取以后 = Now
         读取时长 = (读取以后 - 读取以前).TotalSeconds
         读取速度 = Int(432 / 读取时长)
