@@ -69,10 +69,10 @@ Public Class Form1
         Label3.Text = "正在鉴定..."
 
         On Error GoTo err
-        Dim 下载以前 As Date
-        Dim 下载以后 As Date
-        Dim 下载时长 As Double
-        Dim 下载速度 As Integer
+        Dim 写入以前 As Date
+        Dim 写入以后 As Date
+        Dim 写入时长 As Double
+        Dim 写入速度 As Integer
         Dim 读取以前 As Date
         Dim 读取以后 As Date
         Dim 读取时长 As Double
@@ -81,14 +81,14 @@ Public Class Form1
         Dim 估计价格 As Double
 
 
-        下载以前 = Now
+        写入以前 = Now
         ' This call does not overwrite, so an existing test file on the drive raises an error and
         ' jumps to err.
         My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.CurrentDirectory & "\Data.dat", U盘列表 & ":\valrilia_Udisktest.dat")
-        下载以后 = Now
-        下载时长 = (下载以后 - 下载以前).TotalSeconds
-        下载速度 = Int(432 / 下载时长)
-        Xierutxt.Text = "写入速度:" & 下载速度 & "MB/s"
+        写入以后 = Now
+        写入时长 = (写入以后 - 写入以前).TotalSeconds
+        写入速度 = Int(432 / 写入时长)
+        Xierutxt.Text = "写入速度:" & 写入速度 & "MB/s"
 
         读取以前 = Now
         ' Overwriting Data.dat both restores the local source file and removes the test file from
@@ -104,7 +104,7 @@ Public Class Form1
         容量 = My.Computer.FileSystem.GetDriveInfo(U盘列表 & ":\").TotalSize
         容量G = Int(容量 / 1024 / 1024 / 1024)
         Rongliangtxt.Text = "优盘容量:" & 容量G & "G"
-        估计价格 = Int(1.34 * (读取速度 + 下载速度 + 容量G))
+        估计价格 = Int(1.34 * (读取速度 + 写入速度 + 容量G))
         Gujitxt.Text = "估计价位:" & 估计价格 & "元"
 
         Label3.Text = "一键鉴定"
