@@ -47,13 +47,13 @@ Public Class Form1
         Form2.ComboBox1.Items.Clear()
 
         Dim i As Integer
-        Dim a As Object
+        Dim 盘符 As Object
         U盘列表 = ""
         For i = 0 To My.Computer.FileSystem.Drives.Count - 1
             If My.Computer.FileSystem.Drives(i).DriveType = IO.DriveType.Removable Then
-                a = Mid(My.Computer.FileSystem.Drives(i).ToString, 1, 1)
-                Form2.ComboBox1.Items.Add(a)
-                U盘列表 = U盘列表 & a
+                盘符 = Mid(My.Computer.FileSystem.Drives(i).ToString, 1, 1)
+                Form2.ComboBox1.Items.Add(盘符)
+                U盘列表 = U盘列表 & 盘符
             End If
         Next
         If U盘列表 = "" Then
